@@ -53,8 +53,8 @@ Public Class DemoTeams
         ' With -d the external tool writes unnamed_32.bin.unzlib next to its input. WaitForExit
         ' keeps the read below from starting before the tool has finished.
         Dim aProcess As New System.Diagnostics.Process()
-        aProcess.StartInfo.WorkingDirectory = Application.StartupPath & ".\Temp\"
-        aProcess.StartInfo.FileName = "zlibtool.exe"
+        aProcess.StartInfo.WorkingDirectory = Application.StartupPath & "/Temp/"
+        aProcess.StartInfo.FileName = Application.StartupPath & "/Temp/zlibtool.exe"
         aProcess.StartInfo.Arguments = "unnamed_32.bin -d"
         aProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
         aProcess.Start()
@@ -65,7 +65,7 @@ Public Class DemoTeams
 
         ' File.Open with only a mode opens for reading and writing without sharing, so no other
         ' handle on this file may be open at the same time.
-        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "\temp\unnamed_32.bin.unzlib", FileMode.Open))
+        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib", FileMode.Open))
 
        
         '**************************
@@ -126,7 +126,7 @@ Public Class DemoTeams
 
         Me.TextBoxTeams.Text = listBoxTeams.SelectedItem
 
-        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "\temp\unnamed_32.bin.unzlib", FileMode.Open))
+        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib", FileMode.Open))
 
         If listBoxTeams.SelectedIndex = 0 Then
 
@@ -166,8 +166,8 @@ Public Class DemoTeams
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
 
         Dim aProcess As New System.Diagnostics.Process()
-        aProcess.StartInfo.WorkingDirectory = Application.StartupPath & ".\Temp\"
-        aProcess.StartInfo.FileName = "zlibtool.exe"
+        aProcess.StartInfo.WorkingDirectory = Application.StartupPath & "/Temp/"
+        aProcess.StartInfo.FileName = Application.StartupPath & "/Temp/zlibtool.exe"
         aProcess.StartInfo.Arguments = "unnamed_32.bin.unzlib"
         aProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
         aProcess.Start()
@@ -176,16 +176,16 @@ Public Class DemoTeams
 
         ' The old packed copy has to go first, or the rename to unnamed_32.bin below finds the
         ' name taken.
-        My.Computer.FileSystem.DeleteFile(Application.StartupPath & "./Temp/unnamed_32.bin")
+        My.Computer.FileSystem.DeleteFile(Application.StartupPath & "/Temp/unnamed_32.bin")
 
-        My.Computer.FileSystem.DeleteFile(Application.StartupPath & "./Temp/unnamed_32.bin.unzlib")
+        My.Computer.FileSystem.DeleteFile(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib")
 
-        My.Computer.FileSystem.RenameFile(Application.StartupPath & "./Temp/unnamed_32.bin.unzlib.zlib", "unnamed_32.bin")
+        My.Computer.FileSystem.RenameFile(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib.zlib", "unnamed_32.bin")
 
         ' MoveFile does not overwrite by default, so the target is deleted first.
         My.Computer.FileSystem.DeleteFile(Me.textBoxPfad.Text.ToString)
 
-        My.Computer.FileSystem.MoveFile(Application.StartupPath & "./Temp/unnamed_32.bin", Me.textBoxPfad.Text.ToString)
+        My.Computer.FileSystem.MoveFile(Application.StartupPath & "/Temp/unnamed_32.bin", Me.textBoxPfad.Text.ToString)
 
         MessageBox.Show("Teams saved ...", "Done...", MessageBoxButtons.OK)
 
@@ -256,7 +256,7 @@ Public Class DemoTeams
     ''' </summary>
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
 
-        Dim bWriter As New BinaryWriter(File.Open(Application.StartupPath & "\temp\unnamed_32.bin.unzlib", FileMode.Open))
+        Dim bWriter As New BinaryWriter(File.Open(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib", FileMode.Open))
 
         '************************
         '3. Team Name Change
@@ -784,7 +784,7 @@ Public Class DemoTeams
         ' selected, so the next accept needs a new selection first.
         Me.listBoxTeams.Items.Clear()
 
-        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "\temp\unnamed_32.bin.unzlib", FileMode.Open))
+        Dim bReader As New BinaryReader(File.Open(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib", FileMode.Open))
         '**************************
         'Zu liest um zu sehen ob das Eingelesene 
         'mit dem gesuchten Werten übereinstimmt 
