@@ -206,7 +206,7 @@ Public Class DemoTeams
         System.Diagnostics.Process.Start("http://www.moddingway.com")
     End Sub
     Private Sub ReadmeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadmeToolStripMenuItem.Click
-        System.Diagnostics.Process.Start(Application.StartupPath & "\docs\Readme.txt")
+        System.Diagnostics.Process.Start(Application.StartupPath & "/docs/Readme.txt")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
