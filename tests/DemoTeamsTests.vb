@@ -15,6 +15,12 @@ Public Class DemoTeamsTests
     Private Shared ReadOnly Shorts As String() = {"ENG", "MUN", "ITA", "BRA"}
     Private Shared ReadOnly TempFolder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Temp")
 
+    ' Mono 6.8 can abort at exit while the runner's last thread-pool worker makes its first
+    ' Task.Delay; one delay made here, while the tests run, sets that up beforehand.
+    Shared Sub New()
+        Task.Delay(1).Wait()
+    End Sub
+
     <Fact>
     Public Sub StartDisablesEditingUntilAFileIsOpened()
         WithForm(Sub(form)
@@ -170,9 +176,9 @@ Public Class DemoTeamsTests
         Text.Encoding.UTF8.GetBytes(shortName).CopyTo(data, Bases(team) + 1368)
     End Sub
 
-    ' Writes the packed file into a folder of its own, which becomes the current directory.
+    ' Writes the packed file into the tests' folder, which becomes the current directory.
     Private Shared Function MakeFile() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "DemoTeamsTests-" & Guid.NewGuid().ToString("N"))
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "DemoTeamsTests")
         Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
         Dim file As String = Path.Combine(folder, "unnamed_32.bin")
@@ -227,14 +233,26 @@ Public Class DemoTeamsTests
     End Sub
 
     Private Shared Sub Cancel(dialog As Form)
+        AwaitListing(dialog)
         dialog.DialogResult = DialogResult.Cancel
     End Sub
 
     ' Types the path into the dialog's file name box and presses Open.
     Private Shared Sub Choose(dialog As Form, file As String)
+        AwaitListing(dialog)
         Dim controls As Control() = dialog.Controls.Cast(Of Control)().ToArray()
         controls.OfType(Of ComboBox)().First(Function(box) box.GetType() Is GetType(ComboBox) AndAlso box.DropDownStyle = ComboBoxStyle.DropDown).Text = file
         controls.OfType(Of Button)().First(Function(button) button.Text = "Open").PerformClick()
+    End Sub
+
+    ' The open-file dialog lists its folder, the tests' folder, on a thread of its own, which fails
+    ' when it finds the dialog gone; so the dialog is answered once the list is in, as by a user.
+    Private Shared Sub AwaitListing(dialog As Form)
+        Dim view As ListView = dialog.Controls.OfType(Of ListView)().Single()
+        Dim giveUp As DateTime = DateTime.Now.AddSeconds(10)
+        While view.Items.Count = 0 AndAlso DateTime.Now < giveUp
+            Application.DoEvents()
+        End While
     End Sub
 
     Private Shared Function Find(form As Form, name As String) As Control
@@ -255,7 +273,8 @@ Public Class DemoTeamsTests
                  End Sub)
     End Sub
 
-    ' Windows Forms wants a single-threaded apartment; a failure on that thread fails the test.
+    ' Windows Forms wants a single-threaded apartment; a failure on that thread, or a dialog left
+    ' unanswered for a minute, fails the test.
     Private Shared Sub OnThread(steps As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim thread As New Thread(Sub()
@@ -266,8 +285,9 @@ Public Class DemoTeamsTests
                                      End Try
                                  End Sub)
         thread.SetApartmentState(ApartmentState.STA)
+        thread.IsBackground = True
         thread.Start()
-        thread.Join()
+        Assert.True(thread.Join(TimeSpan.FromMinutes(1)), "The form's thread did not finish.")
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
