@@ -160,8 +160,8 @@ Public Class DemoTeams
     End Sub
     ''' <summary>
     ''' Repacks the edited copy and replaces the user's file. Without -d the tool writes
-    ''' unnamed_32.bin.unzlib.zlib. Afterwards no unpacked copy is left, so the file must be opened
-    ''' again before further edits.
+    ''' unnamed_32.bin.unzlib.zlib. Afterwards no unpacked copy is left, so the editing controls are
+    ''' disabled as at start until the file is opened again.
     ''' </summary>
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
 
@@ -186,6 +186,8 @@ Public Class DemoTeams
         My.Computer.FileSystem.DeleteFile(Me.textBoxPfad.Text.ToString)
 
         My.Computer.FileSystem.MoveFile(Application.StartupPath & "/Temp/unnamed_32.bin", Me.textBoxPfad.Text.ToString)
+
+        DemoTeams_Load(sender, e)
 
         MessageBox.Show("Teams saved ...", "Done...", MessageBoxButtons.OK)
 

@@ -133,6 +133,12 @@ Public Class DemoTeamsTests
                      Open(form, file)
                      Accept(form, 3, "Argentina", "ARG")
                      Assert.Equal("Done...", ClickAnswering(AddressOf Item(form, "SaveToolStripMenuItem").PerformClick, AddressOf Acknowledge))
+
+                     ' No unpacked copy is left, so nothing may reach for it until the next open.
+                     Assert.False(Item(form, "SaveToolStripMenuItem").Enabled)
+                     For Each name As String In {"listBoxTeams", "TextBoxTeams", "TextBoxShort", "ButtonOK"}
+                         Assert.False(Find(form, name).Enabled, name)
+                     Next
                  End Sub)
         Dim expected As Byte() = Original()
         Edit(expected, 3, "Argentina", "ARG")
