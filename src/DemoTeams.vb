@@ -232,19 +232,24 @@ Public Class DemoTeams
     End Sub
 
     ''' <summary>
-    ''' Writes each list entry as one line, replacing the file if it exists.
+    ''' Writes each list entry as one line, replacing the file if it exists. Where Z:\ can't be
+    ''' written, for example on a machine without that drive, a message says why.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Using streamWriter As New StreamWriter("Z:\Datei.txt", False)
+        Try
+            Using streamWriter As New StreamWriter("Z:\Datei.txt", False)
 
-            For i As Integer = 0 To Me.listBoxTeams.Items.Count - 1
-                streamWriter.WriteLine(Me.listBoxTeams.Items(i).ToString())
+                For i As Integer = 0 To Me.listBoxTeams.Items.Count - 1
+                    streamWriter.WriteLine(Me.listBoxTeams.Items(i).ToString())
 
-            Next
-            streamWriter.Close()
+                Next
+                streamWriter.Close()
 
-        End Using
+            End Using
+        Catch ex As IOException
+            MessageBox.Show(ex.Message, "Error...", MessageBoxButtons.OK)
+        End Try
 
     End Sub
 
