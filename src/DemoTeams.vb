@@ -395,10 +395,10 @@ Public Class DemoTeams
             '********************
             'ShortName
             bWriter.BaseStream.Position = 270720
-            ' Expects exactly three characters, since nothing is cleared first. Fewer leave old
-            ' bytes behind them, and more run into the bytes that follow.
-            For x As Integer = 0 To Me.TextBoxShort.Text.Length - 1
-                bWriter.Write(Me.TextBoxShort.Text.Chars(x))
+            ' Always three characters, so nothing of the old short name stays and nothing after it
+            ' is overwritten: a shorter one is padded with zeros, and a longer one is cut.
+            For x As Integer = 0 To 2
+                bWriter.Write(Me.TextBoxShort.Text.PadRight(3, ChrW(0)).Chars(x))
             Next
             '********************
 
@@ -523,8 +523,8 @@ Public Class DemoTeams
             '********************
             'ShortName
             bWriter.BaseStream.Position = 234632
-            For x As Integer = 0 To Me.TextBoxShort.Text.Length - 1
-                bWriter.Write(Me.TextBoxShort.Text.Chars(x))
+            For x As Integer = 0 To 2
+                bWriter.Write(Me.TextBoxShort.Text.PadRight(3, ChrW(0)).Chars(x))
 
             Next
             '********************
@@ -648,8 +648,8 @@ Public Class DemoTeams
             '********************
             'ShortName
             bWriter.BaseStream.Position = 431728
-            For x As Integer = 0 To Me.TextBoxShort.Text.Length - 1
-                bWriter.Write(Me.TextBoxShort.Text.Chars(x))
+            For x As Integer = 0 To 2
+                bWriter.Write(Me.TextBoxShort.Text.PadRight(3, ChrW(0)).Chars(x))
 
             Next
             '********************
@@ -774,8 +774,8 @@ Public Class DemoTeams
             '********************
             'ShortName
             bWriter.BaseStream.Position = 309584
-            For x As Integer = 0 To Me.TextBoxShort.Text.Length - 1
-                bWriter.Write(Me.TextBoxShort.Text.Chars(x))
+            For x As Integer = 0 To 2
+                bWriter.Write(Me.TextBoxShort.Text.PadRight(3, ChrW(0)).Chars(x))
 
             Next
             '********************
