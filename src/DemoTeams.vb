@@ -48,7 +48,7 @@ Public Class DemoTeams
 
                 End If
 
-            My.Computer.FileSystem.CopyFile(Me.textBoxPfad.Text.ToString, Application.StartupPath & "/Temp/unnamed_32.bin")
+            My.Computer.FileSystem.CopyFile(Me.textBoxPfad.Text, Application.StartupPath & "/Temp/unnamed_32.bin")
 
         ' With -d the external tool writes unnamed_32.bin.unzlib next to its input. WaitForExit
         ' keeps the read below from starting before the tool has finished.
@@ -183,9 +183,9 @@ Public Class DemoTeams
         My.Computer.FileSystem.RenameFile(Application.StartupPath & "/Temp/unnamed_32.bin.unzlib.zlib", "unnamed_32.bin")
 
         ' MoveFile does not overwrite by default, so the target is deleted first.
-        My.Computer.FileSystem.DeleteFile(Me.textBoxPfad.Text.ToString)
+        My.Computer.FileSystem.DeleteFile(Me.textBoxPfad.Text)
 
-        My.Computer.FileSystem.MoveFile(Application.StartupPath & "/Temp/unnamed_32.bin", Me.textBoxPfad.Text.ToString)
+        My.Computer.FileSystem.MoveFile(Application.StartupPath & "/Temp/unnamed_32.bin", Me.textBoxPfad.Text)
 
         DemoTeams_Load(sender, e)
 
