@@ -31,8 +31,7 @@ Public Class DemoTeams
         open.Title = "Datei Öffnen"
 
         If open.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim selectedFile As String = open.FileName
-            Me.textBoxPfad.Text = selectedFile
+            Me.textBoxPfad.Text = open.FileName
 
             ' CopyFile does not overwrite by default, so a copy left from an earlier run is
             ' removed first. The unpacked copy is removed only when the packed copy was present.
@@ -75,30 +74,22 @@ Public Class DemoTeams
         '**************************
 
             'READ READ READ READ English,   `marks Man.Utd
-            Dim toll As String
         ' Reads 32 characters with the default UTF-8 decoding. Zero bytes come back as zero
         ' characters and stay part of the list entry.
         bReader.BaseStream.Position = 269352
-            toll = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
             'READ READ READ READ Man.Utd,   `marks Italien
-            Dim toll1 As String
         bReader.BaseStream.Position = 233264
-            toll1 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll1)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
             'READ READ READ READ Italien,   `marks Brasilien
-            Dim toll2 As String
         bReader.BaseStream.Position = 430360
-            toll2 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll2)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
             'READ READ READ READ Brasilien,   `marks English
-            Dim toll3 As String
         bReader.BaseStream.Position = 308216
-            toll3 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll3)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
 
             ' Editing controls are enabled only here, once the unpacked copy exists.
@@ -799,28 +790,20 @@ Public Class DemoTeams
         '**************************
 
         'READ READ READ READ English,   `marks Man.Utd
-            Dim toll As String
         bReader.BaseStream.Position = 269352
-            toll = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
         'READ READ READ READ Man.Utd,   `marks Italien
-            Dim toll1 As String
         bReader.BaseStream.Position = 233264
-            toll1 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll1)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
         'READ READ READ READ Italien,   `marks Brasilien
-            Dim toll2 As String
         bReader.BaseStream.Position = 430360
-            toll2 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll2)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
         'READ READ READ READ Brasilien,   `marks English
-            Dim toll3 As String
         bReader.BaseStream.Position = 308216
-            toll3 = New String(bReader.ReadChars(32))
-            listBoxTeams.Items.Add(toll3)
+            listBoxTeams.Items.Add(New String(bReader.ReadChars(32)))
 
 
         bReader.Close()
